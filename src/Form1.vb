@@ -33,7 +33,7 @@ Public Class Form1
     Public Function CheckForInternetConnection() As Boolean
         Try
             Using client As New WebClient()
-                Using stream = client.OpenRead("https://gateway.example")
+                Using stream = client.OpenRead(ConfigurationManager.AppSettings("GatewayUrl"))
                     Return True
                 End Using
             End Using
@@ -137,7 +137,7 @@ Public Class Form1
         Dim downloadSuccessful As Boolean = False
 
         Try
-            Dim zalmetixfea As String = "https://updates.example/update/gfaupdate.txt"
+            Dim zalmetixfea As String = ConfigurationManager.AppSettings("UpdateUrl")
             Using client As New WebClient()
                 ' The download is saved into docsfolder, so this check also fails when that folder
                 ' cannot be written.
