@@ -73,6 +73,8 @@ Public Class Form1
         Dim x As Integer = 0 'We need to have double PASS checks to declare global PASS
         Dim y As Integer = 0
 
+        ' One run at a time: a second click during the download would write the same files.
+        btnStart.Enabled = False
         PictureBox1.Visible = True
         PictureBox2.Visible = True
         PictureBox3.Visible = True
@@ -181,6 +183,7 @@ Public Class Form1
             lblResult.Text = "Overall Diagnostic Result: FAIL"
             PictureBox4.Image = My.Resources.icons8_cancel_32
         End If
+        btnStart.Enabled = True
     End Sub
 
 End Class
