@@ -68,10 +68,10 @@ Public Class Form1
     End Sub
 
     Private Async Sub btnStart_Click(sender As Object, e As EventArgs) Handles btnStart.Click
-        ' x counts passes out of four (docs write, AppData write, gateway, updates); y counts only
-        ' the two web checks.
-        Dim x As Integer = 0 'We need to have double PASS checks to declare global PASS
-        Dim y As Integer = 0
+        ' passedChecks counts passes out of four (docs write, AppData write, gateway, updates);
+        ' passedWebChecks counts only the two web checks.
+        Dim passedChecks As Integer = 0 'We need to have double PASS checks to declare global PASS
+        Dim passedWebChecks As Integer = 0
 
         ' One run at a time: a second click during the download would write the same files.
         btnStart.Enabled = False
@@ -100,7 +100,7 @@ Public Class Form1
         If File.Exists(docsfolder + "Test.txt") Then
             TextBox1.Text &= vbCrLf & "Docs path = OK"
             PictureBox1.Image = My.Resources.icons8_checkmark_32
-            x += 1
+            passedChecks += 1
         Else
             TextBox1.Text &= vbCrLf & "Docs path = Error"
             PictureBox1.Image = My.Resources.icons8_cancel_32
@@ -119,7 +119,7 @@ Public Class Form1
         If File.Exists(appDataPath + "\ZALMETIX\GenFEA\Test.txt") Then
             TextBox2.Text &= vbCrLf & "App path = OK"
             PictureBox2.Image = My.Resources.icons8_checkmark_32
-            x += 1
+            passedChecks += 1
         Else
             TextBox2.Text &= vbCrLf & "App path = Error"
             PictureBox2.Image = My.Resources.icons8_cancel_32
@@ -127,8 +127,8 @@ Public Class Form1
 
         If CheckForInternetConnection() = True Then
             TextBox3.Text = "Connection to gateway.example is OK"
-            y += 1
-            x += 1
+            passedWebChecks += 1
+            passedChecks += 1
         Else
             TextBox3.Text = "Cannot reach gateway.example"
         End If
@@ -157,8 +157,8 @@ Public Class Form1
                         ' Opening the file is the whole readability test; its content is not read.
                         Using reader As New StreamReader(downloadedFilePath)
                             TextBox3.Text &= vbCrLf & "Connection to updates.example is OK"
-                            y += 1
-                            x += 1
+                            passedWebChecks += 1
+                            passedChecks += 1
                         End Using
                     Catch ex As Exception
                         TextBox3.Text &= vbCrLf & "Error reading downloaded file: " & ex.Message
@@ -169,14 +169,14 @@ Public Class Form1
 
 
         'Check internet connectivity
-        If y = 2 Then
+        If passedWebChecks = 2 Then
             PictureBox3.Image = My.Resources.icons8_checkmark_32
         Else
             PictureBox3.Image = My.Resources.icons8_cancel_32
         End If
 
-        ' PASS needs all four checks; one failure leaves x at 3 or less.
-        If x = 4 Then
+        ' PASS needs all four checks; one failure leaves passedChecks at 3 or less.
+        If passedChecks = 4 Then
             lblResult.Text = "Overall Diagnostic Result: PASS"
             PictureBox4.Image = My.Resources.icons8_checkmark_32
         Else
